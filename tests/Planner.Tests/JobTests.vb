@@ -25,7 +25,7 @@ Public Class JobTests
         Ui(Sub()
                Form.txtSubject1Info.Text = "Read chapter 4"
                Form.txtSubject1Info.Select(0, 4)
-               Raise(Form.txtSubject1Info, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.B))
+               PressCtrl(Form.txtSubject1Info, Keys.B)
                SavePage()
                ClearPage()
                LoadPage()
@@ -56,14 +56,14 @@ Public Class JobTests
         Ui(Sub()
                Box.Text = "Bold me"
                Box.Select(0, 4)
-               Raise(Box, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.B))
+               PressCtrl(Box, Keys.B)
            End Sub)
         Assert.Equal(Color.Blue, Ui(Function() Form.cmdBold.ForeColor))
         Assert.True(Ui(Function() StyleAt(Box, 0) And StyleAt(Box, 3)).HasFlag(FontStyle.Bold))
         Assert.False(Ui(Function() StyleAt(Box, 4)).HasFlag(FontStyle.Bold))
         Ui(Sub()
                Box.Select(0, 4)
-               Raise(Box, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.B))
+               PressCtrl(Box, Keys.B)
            End Sub)
         Assert.NotEqual(Color.Blue, Ui(Function() Form.cmdBold.ForeColor))
         Assert.False(Ui(Function() StyleAt(Box, 0)).HasFlag(FontStyle.Bold))
@@ -109,7 +109,7 @@ Public Class JobTests
                Box.Focus()
                Box.Text = "serif"
                Box.Select(0, 5)
-               Raise(Box, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.U))
+               PressCtrl(Box, Keys.U)
                Box.Select(0, 5)
                Raise(Form.cmbFont, "OnClick", EventArgs.Empty)
                Form.cmbFont.SelectedIndex = 4
@@ -130,10 +130,10 @@ Public Class JobTests
                Box.Focus()
                Box.Text = ""
                Box.SelectedText = "typed"
-               Raise(Box, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Z))
+               PressCtrl(Box, Keys.Z)
            End Sub)
         Assert.Equal("", Ui(Function() Box.Text))
-        Ui(Sub() Raise(Box, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Y)))
+        Ui(Sub() PressCtrl(Box, Keys.Y))
         Assert.Equal("typed", Ui(Function() Box.Text))
     End Sub
 

@@ -54,6 +54,11 @@ Friend Module PlannerApp
         Ctrl.GetType().GetMethod(OnEvent, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {Args.GetType()}, Nothing).Invoke(Ctrl, New Object() {Args})
     End Sub
 
+    ''' <summary>Ctrl and Key pressed in a box, as its KeyDown gives them.</summary>
+    Public Sub PressCtrl(ByVal Box As RichTextBox, ByVal Key As Keys)
+        Raise(Box, "OnKeyDown", New KeyEventArgs(Keys.Control Or Key))
+    End Sub
+
     ''' <summary>A left click at X in a box: it takes the focus, then has its MouseDown.</summary>
     Public Sub ClickAt(ByVal Box As RichTextBox, ByVal X As Integer)
         Box.Focus()

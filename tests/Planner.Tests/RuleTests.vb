@@ -23,7 +23,7 @@ Public Class RuleTests
                Other.Text = "plain"
                Box.Text = "slanted"
                Box.Select(0, 7)
-               Raise(Box, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.I))
+               PressCtrl(Box, Keys.I)
                ClickAt(Other, 300)
            End Sub)
         Assert.NotEqual(Color.Blue, Ui(Function() Form.cmdItalics.ForeColor))
