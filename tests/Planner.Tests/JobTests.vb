@@ -2,7 +2,6 @@ Imports System.Reflection
 Imports Planner
 
 ''' <summary>One test a job of ../shared/JOBS.md, through the running program's own window.</summary>
-<Collection("Planner")>
 Public Class JobTests
     <Fact>
     Public Sub Start_OpensPageOneAndMakesTheDataFolder()

@@ -1,7 +1,6 @@
 Imports Planner
 
 ''' <summary>The rules, branches and error paths that the jobs rest on.</summary>
-<Collection("Planner")>
 Public Class RuleTests
     <Fact>
     Public Sub MissingPageFolder_GivesAnEmptyUnmodifiedPage()
