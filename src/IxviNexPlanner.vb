@@ -599,27 +599,28 @@ Public Class IxviNexPlanner
     End Function
 
     Private Function DetermineIndex(ByVal Color As Color) As Integer
-        ' Inverse of DetermineColor. A colour outside the list shows as Black (index 0).
-        Select Case Color
-            Case Color.Black
+        ' Inverse of DetermineColor, by ARGB value, since the box gives unnamed colours. A colour
+        ' outside the list shows as Black (index 0).
+        Select Case Color.ToArgb
+            Case Color.Black.ToArgb
                 Return 0
-            Case Color.Blue
+            Case Color.Blue.ToArgb
                 Return 1
-            Case Color.Red
+            Case Color.Red.ToArgb
                 Return 2
-            Case Color.Green
+            Case Color.Green.ToArgb
                 Return 3
-            Case Color.Orange
+            Case Color.Orange.ToArgb
                 Return 4
-            Case Color.Yellow
+            Case Color.Yellow.ToArgb
                 Return 5
-            Case Color.Pink
+            Case Color.Pink.ToArgb
                 Return 6
-            Case Color.Purple
+            Case Color.Purple.ToArgb
                 Return 7
-            Case Color.Brown
+            Case Color.Brown.ToArgb
                 Return 8
-            Case Color.Gray
+            Case Color.Gray.ToArgb
                 Return 9
             Case Else
                 Return 0
@@ -753,9 +754,17 @@ Public Class IxviNexPlanner
     Private Sub cmbColors_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbColors.SelectedIndexChanged
         Dim DesiredColor As Color = DetermineColor(cmbColors.SelectedIndex)
         If Textbox IsNot Nothing Then
-            ' An empty Text means the list was just cleared by PreserveFormatting, so no colour is
-            ' applied.
-            If cmbColors.Text = vbNullString Then Exit Sub
+            ' An empty Text means the list was just cleared by PreserveFormatting, and a list without
+            ' focus is only being refreshed by it, so no colour is applied.
+            If cmbColors.Text = vbNullString OrElse Not cmbColors.Focused Then Exit Sub
+            ' Colouring a selection is one undo step. It is queued as one, so UndoText does not
+            ' take an earlier formatting group's count for it.
+            If Textbox.SelectionLength > 0 Then
+                With FormatLengths(GetTextBoxNumber(Textbox))
+                    .Length(.CurrentPos) = 1
+                    If .CurrentPos = 99 Then .CurrentPos = 0 Else .CurrentPos += 1
+                End With
+            End If
             Textbox.SelectionColor = DesiredColor
             HasModified = True
             ' Only a real click on the list returns focus and the caret to the box.

@@ -92,6 +92,7 @@ Public Class JobTests
                Box.Focus()
                Box.Text = "red text"
                Box.Select(0, 3)
+               Form.cmbColors.Focus()
                Form.cmbColors.SelectedIndex = 2
            End Sub)
         Assert.Equal(Color.Red, Ui(Function() Form.lblColor.BackColor))
@@ -99,6 +100,24 @@ Public Class JobTests
                                        Box.Select(1, 1)
                                        Return Box.SelectionColor
                                    End Function))
+        ' Moving on from a selection of two colours refreshes the list and leaves the text alone.
+        Ui(Sub()
+               Box.Focus()
+               Box.Select(0, 8)
+               Raise(Box, "OnKeyDown", New KeyEventArgs(Keys.Right))
+           End Sub)
+        Assert.Equal(Color.Red.ToArgb(), Ui(Function()
+                                                Box.Select(1, 1)
+                                                Return Box.SelectionColor.ToArgb()
+                                            End Function))
+        ' A reopened page gives the box unnamed colours; the list still names them.
+        Ui(Sub()
+               SavePage()
+               LoadPage()
+               Box.Select(1, 1)
+               ClickAt(Box, 5)
+           End Sub)
+        Assert.Equal("Red", Ui(Function() Form.cmbColors.Text))
     End Sub
 
     <Fact>

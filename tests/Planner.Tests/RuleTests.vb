@@ -50,6 +50,7 @@ Public Class RuleTests
                                            Box.Focus()
                                            Box.Text = "colour"
                                            Box.SelectAll()
+                                           Form.cmbColors.Focus()
                                            Form.cmbColors.SelectedIndex = Picked
                                            Return Box.SelectionColor.Name
                                        End Function)
