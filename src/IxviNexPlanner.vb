@@ -492,7 +492,7 @@ Public Class IxviNexPlanner
         ElseIf Item = "Paste" Then
             Textbox.Paste()
         ElseIf Item = "Delete" Then
-            Textbox.Text = Textbox.Text.Remove(Textbox.SelectionStart, Textbox.SelectionLength)
+            Textbox.SelectedText = vbNullString
             HasModified = True
         ElseIf Item = "Select All" Then
             Textbox.SelectAll()

@@ -173,6 +173,15 @@ Public Class JobTests
            End Sub)
         Assert.Equal("this", Ui(Function() Box.Text))
         Assert.Equal("cut ", Ui(Function() Clipboard.GetText()))
+        ' Delete takes the selection out and keeps the formatting of the rest.
+        Ui(Sub()
+               Box.Select(0, 2)
+               PressCtrl(Box, Keys.B)
+               Box.Select(2, 2)
+               Raise(Menu, "OnItemClicked", New ToolStripItemClickedEventArgs(Menu.Items(6)))
+           End Sub)
+        Assert.Equal("th", Ui(Function() Box.Text))
+        Assert.True(Ui(Function() StyleAt(Box, 1)).HasFlag(FontStyle.Bold))
     End Sub
 
     <Fact>
