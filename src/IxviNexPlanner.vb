@@ -108,9 +108,9 @@ Public Class IxviNexPlanner
     End Sub
 
     Private Sub Form_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' With the tray option on, closing only hides to the tray and cancels the close. Leaving
-        ' the program must go through EndProgram.
-        If UsesSystemTray Then
+        ' With the tray option on, a close by the user only hides to the tray and cancels the close.
+        ' Leaving the program must go through EndProgram.
+        If UsesSystemTray AndAlso e.CloseReason = CloseReason.UserClosing Then
             MinimizeToTray()
             e.Cancel = True
 

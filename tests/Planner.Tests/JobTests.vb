@@ -232,6 +232,10 @@ Public Class JobTests
         Assert.True(Ui(Function() HasShownTrayMsg))
         Ui(Sub() MenuItemOpen(Nothing, EventArgs.Empty))
         Assert.True(Ui(Function() Form.Visible))
+        ' A shutdown or logoff is not turned into a hide: it is let through (here held by No).
+        Ui(Sub() HasModified = True)
+        Assert.True(Answering("IxviNex Planner", Sub() Raise(Form, "OnFormClosing", New FormClosingEventArgs(CloseReason.WindowsShutDown, False)), Sub(Box) Click(Box, "No")))
+        Assert.True(Ui(Function() Form.Visible))
         Ui(Sub() SaveTraySettings(False, False))
     End Sub
 
