@@ -448,7 +448,7 @@ Public Class IxviNexPlanner
     Private Sub LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkClickedEventArgs) Handles txtSubject1.LinkClicked, txtSubject2.LinkClicked, txtSubject3.LinkClicked, txtSubject4.LinkClicked, txtSubject5.LinkClicked, txtSubject1Info.LinkClicked, txtSubject2Info.LinkClicked, txtSubject3Info.LinkClicked, txtSubject4Info.LinkClicked, txtSubject5Info.LinkClicked
         ' The link text is handed to the shell, which opens it with the program associated with
         ' its scheme.
-        System.Diagnostics.Process.Start(e.LinkText)
+        Try : System.Diagnostics.Process.Start(e.LinkText) : Catch : End Try
     End Sub
 
     Private Sub SetContextMenuStrip()
