@@ -159,13 +159,11 @@ Public Class IxviNexPlanner
     Private Sub WhoIsFocused(ByVal sender As Object, ByVal e As EventArgs) Handles txtDate.GotFocus, txtSubject1.GotFocus, txtSubject2.GotFocus, txtSubject3.GotFocus, txtSubject4.GotFocus, txtSubject5.GotFocus, txtSubject1Info.GotFocus, txtSubject2Info.GotFocus, txtSubject3Info.GotFocus, txtSubject4Info.GotFocus, txtSubject5Info.GotFocus
         ' Textbox records the last box that gained focus. The toolbar, the colour and font lists,
         ' and the context menu all act on it.
-        Textbox = New RichTextBox
         Textbox = sender
     End Sub
 
     Private Sub SaveCharPosition(ByVal sender As Object, ByVal e As EventArgs) Handles txtDate.LostFocus, txtSubject1.LostFocus, txtSubject2.LostFocus, txtSubject3.LostFocus, txtSubject4.LostFocus, txtSubject5.LostFocus, txtSubject1Info.LostFocus, txtSubject2Info.LostFocus, txtSubject3Info.LostFocus, txtSubject4Info.LostFocus, txtSubject5Info.LostFocus
-        Dim TextBox As New RichTextBox
-        TextBox = sender
+        Dim TextBox As RichTextBox = sender
         ' Saved so formatting buttons and the colour and font lists can put the caret back after
         ' they take focus.
         CharPosition = TextBox.SelectionStart
@@ -216,7 +214,6 @@ Public Class IxviNexPlanner
     Private Sub ItalicizeText(ByVal TxtBox As RichTextBox, Optional ByVal KeyboardShortcut As Boolean = False)
         Dim CurrentPos As Integer = TxtBox.SelectionStart
         Dim EndPos As Integer = CurrentPos + TxtBox.SelectionLength
-        Dim TextBoxNum As Integer = GetTextBoxNumber(TxtBox)
         Dim ItalicizesCleared As Boolean = False
         AddToQueue(TxtBox)
         If Not TxtBox.SelectedText = vbNullString Then
@@ -250,7 +247,6 @@ Public Class IxviNexPlanner
     Private Sub UnderlineText(ByVal TxtBox As RichTextBox, Optional ByVal KeyboardShortcut As Boolean = False)
         Dim CurrentPos As Integer = TxtBox.SelectionStart
         Dim EndPos As Integer = CurrentPos + TxtBox.SelectionLength
-        Dim TextBoxNum As Integer = GetTextBoxNumber(TxtBox)
         Dim UnderlinesCleared As Boolean = False
         AddToQueue(TxtBox)
         If Not TxtBox.SelectedText = vbNullString Then
@@ -284,7 +280,6 @@ Public Class IxviNexPlanner
     Private Sub StrikeoutText(ByVal TxtBox As RichTextBox, Optional ByVal KeyboardShortcut As Boolean = False)
         Dim CurrentPos As Integer = TxtBox.SelectionStart
         Dim EndPos As Integer = CurrentPos + TxtBox.SelectionLength
-        Dim TextBoxNum As Integer = GetTextBoxNumber(TxtBox)
         Dim StrikeoutsCleared As Boolean = False
         AddToQueue(TxtBox)
         If Not TxtBox.SelectedText = vbNullString Then
@@ -795,8 +790,7 @@ Public Class IxviNexPlanner
                     For i = CurrentPos To EndPos - 1
                         Textbox.SelectionStart = i
                         Textbox.SelectionLength = 1
-                        Dim StyleStor As FontStyle = Textbox.SelectionFont.Style
-                        Textbox.SelectionFont = New Font(cmbFont.Text, 8.25, StyleStor)
+                        Textbox.SelectionFont = New Font(cmbFont.Text, 8.25, Textbox.SelectionFont.Style)
                     Next
                     Textbox.Focus()
                     Textbox.SelectionStart = CharPosition
