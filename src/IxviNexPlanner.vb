@@ -172,7 +172,7 @@ Public Class IxviNexPlanner
     Private Sub BoldText(ByVal TxtBox As RichTextBox, Optional ByVal KeyboardShortcut As Boolean = False)
         Dim CurrentPos As Integer = TxtBox.SelectionStart
         Dim EndPos As Integer = CurrentPos + TxtBox.SelectionLength
-        Dim BoldsCleared As Boolean = False
+        Dim BoldAdded As Boolean = False
         AddToQueue(TxtBox)
         If Not TxtBox.SelectedText = vbNullString Then
             ' Styles one character at a time so each character keeps its own font and other
@@ -181,8 +181,8 @@ Public Class IxviNexPlanner
             For i = CurrentPos To EndPos - 1
                 TxtBox.SelectionStart = i
                 TxtBox.SelectionLength = 1
-                If i = CurrentPos Then If Not TxtBox.SelectionFont.Bold Then BoldsCleared = True
-                If BoldsCleared Then
+                If i = CurrentPos Then If Not TxtBox.SelectionFont.Bold Then BoldAdded = True
+                If BoldAdded Then
                     TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style Or FontStyle.Bold)
                 Else
                     TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style And Not FontStyle.Bold)
@@ -192,12 +192,12 @@ Public Class IxviNexPlanner
             ' With no selection, this toggles the style used for the next typed text at the caret.
             If Not TxtBox.SelectionFont.Bold Then
                 TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style Or FontStyle.Bold)
-                BoldsCleared = True
+                BoldAdded = True
             Else : TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style And Not FontStyle.Bold)
             End If
         End If
         ' Blue button text marks the style as active at the caret.
-        If BoldsCleared Then cmdBold.ForeColor = Color.Blue Else cmdBold.ForeColor = BtnDefaultColor
+        If BoldAdded Then cmdBold.ForeColor = Color.Blue Else cmdBold.ForeColor = BtnDefaultColor
         ' The loop above moved the selection one character at a time, so the original span is
         ' restored here.
         TxtBox.SelectionStart = CurrentPos
@@ -214,14 +214,14 @@ Public Class IxviNexPlanner
     Private Sub ItalicizeText(ByVal TxtBox As RichTextBox, Optional ByVal KeyboardShortcut As Boolean = False)
         Dim CurrentPos As Integer = TxtBox.SelectionStart
         Dim EndPos As Integer = CurrentPos + TxtBox.SelectionLength
-        Dim ItalicizesCleared As Boolean = False
+        Dim ItalicAdded As Boolean = False
         AddToQueue(TxtBox)
         If Not TxtBox.SelectedText = vbNullString Then
             For i = CurrentPos To EndPos - 1
                 TxtBox.SelectionStart = i
                 TxtBox.SelectionLength = 1
-                If i = CurrentPos Then If Not TxtBox.SelectionFont.Italic Then ItalicizesCleared = True
-                If ItalicizesCleared Then
+                If i = CurrentPos Then If Not TxtBox.SelectionFont.Italic Then ItalicAdded = True
+                If ItalicAdded Then
                     TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style Or FontStyle.Italic)
                 Else
                     TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style And Not FontStyle.Italic)
@@ -230,11 +230,11 @@ Public Class IxviNexPlanner
         Else
             If Not TxtBox.SelectionFont.Italic Then
                 TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style Or FontStyle.Italic)
-                ItalicizesCleared = True
+                ItalicAdded = True
             Else : TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style And Not FontStyle.Italic)
             End If
         End If
-        If ItalicizesCleared Then cmdItalics.ForeColor = Color.Blue Else cmdItalics.ForeColor = BtnDefaultColor
+        If ItalicAdded Then cmdItalics.ForeColor = Color.Blue Else cmdItalics.ForeColor = BtnDefaultColor
         TxtBox.SelectionStart = CurrentPos
         TxtBox.SelectionLength = EndPos - CurrentPos
         If Not KeyboardShortcut Then
@@ -247,14 +247,14 @@ Public Class IxviNexPlanner
     Private Sub UnderlineText(ByVal TxtBox As RichTextBox, Optional ByVal KeyboardShortcut As Boolean = False)
         Dim CurrentPos As Integer = TxtBox.SelectionStart
         Dim EndPos As Integer = CurrentPos + TxtBox.SelectionLength
-        Dim UnderlinesCleared As Boolean = False
+        Dim UnderlineAdded As Boolean = False
         AddToQueue(TxtBox)
         If Not TxtBox.SelectedText = vbNullString Then
             For i = CurrentPos To EndPos - 1
                 TxtBox.SelectionStart = i
                 TxtBox.SelectionLength = 1
-                If i = CurrentPos Then If Not TxtBox.SelectionFont.Underline Then UnderlinesCleared = True
-                If UnderlinesCleared Then
+                If i = CurrentPos Then If Not TxtBox.SelectionFont.Underline Then UnderlineAdded = True
+                If UnderlineAdded Then
                     TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style Or FontStyle.Underline)
                 Else
                     TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style And Not FontStyle.Underline)
@@ -263,11 +263,11 @@ Public Class IxviNexPlanner
         Else
             If Not TxtBox.SelectionFont.Underline Then
                 TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style Or FontStyle.Underline)
-                UnderlinesCleared = True
+                UnderlineAdded = True
             Else : TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style And Not FontStyle.Underline)
             End If
         End If
-        If UnderlinesCleared Then cmdUnderline.ForeColor = Color.Blue Else cmdUnderline.ForeColor = BtnDefaultColor
+        If UnderlineAdded Then cmdUnderline.ForeColor = Color.Blue Else cmdUnderline.ForeColor = BtnDefaultColor
         TxtBox.SelectionStart = CurrentPos
         TxtBox.SelectionLength = EndPos - CurrentPos
         If Not KeyboardShortcut Then
@@ -280,14 +280,14 @@ Public Class IxviNexPlanner
     Private Sub StrikeoutText(ByVal TxtBox As RichTextBox, Optional ByVal KeyboardShortcut As Boolean = False)
         Dim CurrentPos As Integer = TxtBox.SelectionStart
         Dim EndPos As Integer = CurrentPos + TxtBox.SelectionLength
-        Dim StrikeoutsCleared As Boolean = False
+        Dim StrikeoutAdded As Boolean = False
         AddToQueue(TxtBox)
         If Not TxtBox.SelectedText = vbNullString Then
             For i = CurrentPos To EndPos - 1
                 TxtBox.SelectionStart = i
                 TxtBox.SelectionLength = 1
-                If i = CurrentPos Then If Not TxtBox.SelectionFont.Strikeout Then StrikeoutsCleared = True
-                If StrikeoutsCleared Then
+                If i = CurrentPos Then If Not TxtBox.SelectionFont.Strikeout Then StrikeoutAdded = True
+                If StrikeoutAdded Then
                     TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style Or FontStyle.Strikeout)
                 Else
                     TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style And Not FontStyle.Strikeout)
@@ -296,11 +296,11 @@ Public Class IxviNexPlanner
         Else
             If Not TxtBox.SelectionFont.Strikeout Then
                 TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style Or FontStyle.Strikeout)
-                StrikeoutsCleared = True
+                StrikeoutAdded = True
             Else : TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style And Not FontStyle.Strikeout)
             End If
         End If
-        If StrikeoutsCleared Then cmdStrikeout.ForeColor = Color.Blue Else cmdStrikeout.ForeColor = BtnDefaultColor
+        If StrikeoutAdded Then cmdStrikeout.ForeColor = Color.Blue Else cmdStrikeout.ForeColor = BtnDefaultColor
         TxtBox.SelectionStart = CurrentPos
         TxtBox.SelectionLength = EndPos - CurrentPos
         If Not KeyboardShortcut Then
@@ -707,43 +707,43 @@ Public Class IxviNexPlanner
         ' The tooltip text is built on the first hover only; later hovers find it already set and
         ' return.
         If ToolTipText.GetToolTip(sender).Length > 1 Then Exit Sub
-        Dim AlgorithmText As String = Nothing
+        Dim TipText As String = Nothing
         Dim CtrlB As String = "Ctrl + B"
         Dim CtrlI As String = "Ctrl + I"
         Dim CtrlU As String = "Ctrl + U"
         Dim CtrlS As String = "Ctrl + S"
         If sender Is cmdClear Then
-            AlgorithmText = "Clears the page contents without saving."
+            TipText = "Clears the page contents without saving."
         ElseIf sender Is cmdBold Then
-            AlgorithmText = "Bolds the selected text (" & CtrlB & ")."
+            TipText = "Bolds the selected text (" & CtrlB & ")."
         ElseIf sender Is cmdItalics Then
-            AlgorithmText = "Italicizes the selected text (" & CtrlI & ")."
+            TipText = "Italicizes the selected text (" & CtrlI & ")."
         ElseIf sender Is cmdUnderline Then
-            AlgorithmText = "Underlines the selected text (" & CtrlU & ")."
+            TipText = "Underlines the selected text (" & CtrlU & ")."
         ElseIf sender Is cmdStrikeout Then
-            AlgorithmText = "Draws a line through the selected text (" & CtrlS & ")."
+            TipText = "Draws a line through the selected text (" & CtrlS & ")."
         ElseIf sender Is cmbColors Then
-            AlgorithmText = "Changes the color of the selected text."
+            TipText = "Changes the color of the selected text."
         ElseIf sender Is cmbFont Then
-            AlgorithmText = "Changes the font of the selected text."
+            TipText = "Changes the font of the selected text."
         ElseIf sender Is btnImportSubjects Then
-            AlgorithmText = "Takes the subjects from another page and puts them onto the current page."
+            TipText = "Takes the subjects from another page and puts them onto the current page."
         ElseIf sender Is cmdExport Then
-            AlgorithmText = "Outputs the current page to a file. Formatting such as bolding and underlining will not be saved."
+            TipText = "Outputs the current page to a file. Formatting such as bolding and underlining will not be saved."
         ElseIf sender Is cmdPrevious Then
-            AlgorithmText = "Goes to the previous page."
+            TipText = "Goes to the previous page."
         ElseIf sender Is cmdSave Then
-            AlgorithmText = "Saves the current page."
+            TipText = "Saves the current page."
         ElseIf sender Is cmdSearch Then
-            AlgorithmText = "Opens the desired page number."
+            TipText = "Opens the desired page number."
         ElseIf sender Is cmdExit Then
-            AlgorithmText = "Exits the program."
+            TipText = "Exits the program."
         ElseIf sender Is cmdNext Then
-            AlgorithmText = "Goes to the next page."
+            TipText = "Goes to the next page."
         ElseIf sender Is btnSettings Then
-            AlgorithmText = "Opens up the settings window."
+            TipText = "Opens up the settings window."
         End If
-        ToolTipText.SetToolTip(sender, AlgorithmText)
+        ToolTipText.SetToolTip(sender, TipText)
     End Sub
 
     Private Sub cmbColors_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbColors.SelectedIndexChanged
