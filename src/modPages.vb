@@ -87,17 +87,17 @@ Module modPages
                 HasModified = False
             Else
                 IxviNexDataDir = (IxviNexDataDir & "\")
-                .txtDate.LoadFile((IxviNexDataDir & "Date.rtf"))
-                .txtSubject1.LoadFile((IxviNexDataDir & "Subject1.rtf"))
-                .txtSubject2.LoadFile((IxviNexDataDir & "Subject2.rtf"))
-                .txtSubject3.LoadFile((IxviNexDataDir & "Subject3.rtf"))
-                .txtSubject4.LoadFile((IxviNexDataDir & "Subject4.rtf"))
-                .txtSubject5.LoadFile((IxviNexDataDir & "Subject5.rtf"))
-                .txtSubject1Info.LoadFile((IxviNexDataDir & "Subject1Info.rtf"))
-                .txtSubject2Info.LoadFile((IxviNexDataDir & "Subject2Info.rtf"))
-                .txtSubject3Info.LoadFile((IxviNexDataDir & "Subject3Info.rtf"))
-                .txtSubject4Info.LoadFile((IxviNexDataDir & "Subject4Info.rtf"))
-                .txtSubject5Info.LoadFile((IxviNexDataDir & "Subject5Info.rtf"))
+                .txtDate.LoadFile(IxviNexDataDir & "Date.rtf")
+                .txtSubject1.LoadFile(IxviNexDataDir & "Subject1.rtf")
+                .txtSubject2.LoadFile(IxviNexDataDir & "Subject2.rtf")
+                .txtSubject3.LoadFile(IxviNexDataDir & "Subject3.rtf")
+                .txtSubject4.LoadFile(IxviNexDataDir & "Subject4.rtf")
+                .txtSubject5.LoadFile(IxviNexDataDir & "Subject5.rtf")
+                .txtSubject1Info.LoadFile(IxviNexDataDir & "Subject1Info.rtf")
+                .txtSubject2Info.LoadFile(IxviNexDataDir & "Subject2Info.rtf")
+                .txtSubject3Info.LoadFile(IxviNexDataDir & "Subject3Info.rtf")
+                .txtSubject4Info.LoadFile(IxviNexDataDir & "Subject4Info.rtf")
+                .txtSubject5Info.LoadFile(IxviNexDataDir & "Subject5Info.rtf")
                 HasModified = False
             End If
         End With
