@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports Planner
 
-''' <summary>One test a job of ../shared/JOBS.md, through the running program's own window.</summary>
+''' <summary>One test for each thing the program does, through the running program's own window.</summary>
 Public Class JobTests
     <Fact>
     Public Sub Start_OpensPageOneAndMakesTheDataFolder()
